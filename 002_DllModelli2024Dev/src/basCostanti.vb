@@ -40,8 +40,8 @@ Module basCostanti
         ' PDF units are 1/72 inch, so an X 72 points right of the crop box edge gives 96 pixels at
         ' 96 dpi.
         Dim pointX As Single = ((src.X - CType(box.Left, Single)) / 72.0F) * dpiX
-        ' PDF Y grows upward, so the distance is measured down from the crop box bottom.
-        Dim pointY As Single = ((CType(box.Bottom, Single) - src.Y) / 72.0F) * dpiY
+        ' PDF Y grows upward and screen pixels run down, so the distance is measured down from the crop box top.
+        Dim pointY As Single = ((CType(box.Top, Single) - src.Y) / 72.0F) * dpiY
         If pointX < 0.0F Then
             pointX *= -1.0F
         End If
