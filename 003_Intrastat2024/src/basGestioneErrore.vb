@@ -20,7 +20,7 @@ Module basGestioneErrore
             ' This error number is handled as the data server going offline and is not sent to the
             ' error-reporting component.
             If Numero = -2147467259 Then
-                MsgBox("Attenzione il server dati non è più in linea. Il programma verrà chiuso. (" & Dadove & " " & Descrizione & ").", 48, "Errore di rete o disco")
+                MsgBox("Attenzione il server dati non è più in linea. Il programma verrà chiuso. (" & Dadove & " " & Descrizione & ").", MsgBoxStyle.Exclamation, "Errore di rete o disco")
                 GestioneERRORE = "N"
             Else
                 Dim cGestioneEr As clsZallaFenGestioneErrore = New clsZallaFenGestioneErrore
